@@ -266,8 +266,9 @@ Public Class Hauptmaske
 
     Private Sub B_UpdateStarten_Click(sender As Object, e As EventArgs) Handles B_UpdateStarten.Click
 
-        ' This is set before the call so it already holds this value when the download starts.
-        T_DateiDownloadArt.Text = "Download_Install_Update"
+        ' A newer download center found at the start keeps its own download; otherwise the update
+        ' and installation downloads start.
+        If T_DateiDownloadArt.Text <> "UpdateProgrammVersionPruefen" Then T_DateiDownloadArt.Text = "Download_Install_Update"
 
         DownloadProgrammeStarten()
 

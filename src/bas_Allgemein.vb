@@ -321,6 +321,8 @@ Module bas_Allgemein
 
             End If
 
+            If .T_DateiDownloadArt.Text = "UpdateProgrammVersionPruefen" Then .B_UpdateStarten.Enabled = .KO_BedingungenAkzeptieren.Checked
+
             .BE_Beschriftung01.Visible = T_TitelAus
             .BE_Beschriftung02.Visible = T_TitelAus
             .BE_Beschriftung03.Visible = T_TitelAus
