@@ -12,10 +12,7 @@ Public Class DownloadTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                Dim Ordner As String = Modus("Update")
-                ComputerVersionen(Ordner, "[Hauptprogramm]", "2.4.0")
-                LizenzPruefen("MUSTER-1001")
+                Dim Ordner As String = Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
                 With Maske
                     NurAnkreuzen(.ListView2, 0, 7)
                     .KO_BedingungenAkzeptieren.Checked = True
@@ -39,10 +36,7 @@ Public Class DownloadTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                Dim Ordner As String = Modus("Update")
-                ComputerVersionen(Ordner, "[Hauptprogramm]", "2.4.0", "[Datanorm]", "1.3.0")
-                LizenzPruefen("MUSTER-1001")
+                Dim Ordner As String = Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0", "[Datanorm]", "1.3.0")
                 With Maske
                     .KO_BedingungenAkzeptieren.Checked = True
                     Using Offen1 As New FileStream(Ordner & "\OBRORIO.ade", FileMode.Create, FileAccess.ReadWrite, FileShare.None),
@@ -66,9 +60,7 @@ Public Class DownloadTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                Dim Ordner As String = Modus("Installation")
-                LizenzPruefen("MUSTER-1001")
+                Dim Ordner As String = Lizenziert("Installation", "MUSTER-1001")
                 With Maske
                     Assert.True(.OP_Art01.Checked)
                     NurAnkreuzen(.ListView1, 0, 5)

@@ -128,6 +128,18 @@ Friend Module Hilfe
         Maske.B_LizenzPruefen.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Opens the window, points it at a new folder for the mode given (with the installed versions
+    ''' given, in update mode) and checks the licence key, as a user does. Returns the folder.
+    ''' </summary>
+    Friend Function Lizenziert(Start As String, Schluessel As String, ParamArray Installiert As String()) As String
+        Starten()
+        Dim Ordner As String = Modus(Start)
+        If Installiert.Length > 0 Then ComputerVersionen(Ordner, Installiert)
+        LizenzPruefen(Schluessel)
+        Return Ordner
+    End Function
+
     ''' <summary>The installed versions of the sample update path in stubs/update-path.</summary>
     Friend Sub ComputerVersionen(Ordner As String, ParamArray Zeilen As String())
         File.WriteAllLines(Ordner & "\Versionsupdate_Info_Computer.txt", Zeilen)

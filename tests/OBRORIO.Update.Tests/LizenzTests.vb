@@ -6,9 +6,7 @@ Public Class LizenzTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                ComputerVersionen(Modus("Update"), "[Hauptprogramm]", "2.4.0")
-                LizenzPruefen("MUSTER-1001")
+                Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
                 With Maske
                     Assert.Equal("OK", .T_LizenGeprueft.Text)
                     Assert.Equal("Musterkunde GmbH, Musterstadt", .T_LizenzName.Text)
@@ -44,9 +42,7 @@ Public Class LizenzTests
                 Else
                     ServerDatei("OBRORIO_VERSIONEN/" & Versionsdatei.Replace("{PC}", Environment.MachineName), "[Hauptprogramm]", "3.0.0")
                 End If
-                Starten()
-                ComputerVersionen(Modus("Update"), "[Hauptprogramm]", "2.4.0")
-                LizenzPruefen("MUSTER-1001")
+                Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
                 With Maske
                     Assert.Equal(Geprueft, .T_LizenGeprueft.Text)
                     Assert.Equal(Softwarepflege, .T_SoftwarePflege.Text)
@@ -62,9 +58,7 @@ Public Class LizenzTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                Modus("Update")
-                LizenzPruefen("MUSTER-1001")
+                Lizenziert("Update", "MUSTER-1001")
                 With Maske
                     .OP_Art04.Checked = True
                     Assert.True(.T_Lizenzinfo03.Visible)
@@ -84,9 +78,7 @@ Public Class LizenzTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                ComputerVersionen(Modus("Update"), "[Hauptprogramm]", "2.4.0")
-                LizenzPruefen("MUSTER-1001")
+                Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
                 With Maske
                     Assert.True(.OP_Art02.Checked)
                     .KO_BedingungenLesen.Checked = True

@@ -13,10 +13,7 @@ Public Class RegelnTests
             Sub()
                 ServerDateien()
                 ServerDatei("OBRORIO_VERSIONEN/Versionsupdate_Info.txt", "[Hauptprogramm]", "2.5.0", "[Auftragsplanung]", "2.5.0", "[Seriendruck]", "1.2.0")
-                Starten()
-                Dim Ordner As String = Modus("Update")
-                ComputerVersionen(Ordner, "[Hauptprogramm]", "2.4.0", "[Auftragsplanung]", "2.5.0", "[Datanorm]", "1.3.0", "[Seriendruck]", "1.2.0")
-                LizenzPruefen("MUSTER-1001")
+                Dim Ordner As String = Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0", "[Auftragsplanung]", "2.5.0", "[Datanorm]", "1.3.0", "[Seriendruck]", "1.2.0")
                 With Maske
                     Assert.Equal({"Update", "OK", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich"}, Spalte(.ListView2, 0))
                     Assert.Equal({True, False, False}, .ListView2.Items.Cast(Of ListViewItem).Take(3).Select(Function(Zeile) Zeile.Checked))
@@ -36,9 +33,7 @@ Public Class RegelnTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Starten()
-                Dim Ordner As String = Modus("Installation")
-                LizenzPruefen("MUSTER-1001")
+                Dim Ordner As String = Lizenziert("Installation", "MUSTER-1001")
                 With Maske
                     Assert.All(Spalte(.ListView2, 0), Sub(Status) Assert.Equal("nicht möglich", Status))
                     Assert.False(.ListView2.CheckBoxes)
