@@ -140,7 +140,7 @@ Friend Module Hilfe
         Return Ordner
     End Function
 
-    ''' <summary>The installed versions of the sample update path in stubs/update-path.</summary>
+    ''' <summary>Writes the installed versions into the update path, as the installed program keeps them.</summary>
     Friend Sub ComputerVersionen(Ordner As String, ParamArray Zeilen As String())
         File.WriteAllLines(Ordner & "\Versionsupdate_Info_Computer.txt", Zeilen)
     End Sub
