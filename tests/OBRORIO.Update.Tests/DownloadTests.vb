@@ -12,7 +12,7 @@ Public Class DownloadTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Dim Ordner As String = Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
+                Dim Ordner As String = HinterDerLizenzpruefung("Update", "[Hauptprogramm]", "2.4.0")
                 With Maske
                     NurAnkreuzen(.ListView2, 0, 7)
                     .KO_BedingungenAkzeptieren.Checked = True
@@ -36,7 +36,7 @@ Public Class DownloadTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Dim Ordner As String = Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0", "[Datanorm]", "1.3.0")
+                Dim Ordner As String = HinterDerLizenzpruefung("Update", "[Hauptprogramm]", "2.4.0", "[Datanorm]", "1.3.0")
                 With Maske
                     .KO_BedingungenAkzeptieren.Checked = True
                     Using Offen1 As New FileStream(Ordner & "\OBRORIO.ade", FileMode.Create, FileAccess.ReadWrite, FileShare.None),
@@ -60,7 +60,7 @@ Public Class DownloadTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Dim Ordner As String = Lizenziert("Installation", "MUSTER-1001")
+                Dim Ordner As String = HinterDerLizenzpruefung("Installation")
                 With Maske
                     Assert.True(.OP_Art01.Checked)
                     NurAnkreuzen(.ListView1, 0, 5)

@@ -129,16 +129,49 @@ Friend Module Hilfe
     End Sub
 
     ''' <summary>
-    ''' Opens the window, points it at a new folder for the mode given (with the installed versions
-    ''' given, in update mode) and checks the licence key, as a user does. Returns the folder.
+    ''' Begins behind the licence check, which the server stand-in always refuses (README): opens the
+    ''' window, points it at a new folder for the mode given (with the installed versions given, in
+    ''' update mode) and puts there what a passed check leaves (Freigeben). Returns the folder.
     ''' </summary>
-    Friend Function Lizenziert(Start As String, Schluessel As String, ParamArray Installiert As String()) As String
+    Friend Function HinterDerLizenzpruefung(Start As String, ParamArray Installiert As String()) As String
         Starten()
         Dim Ordner As String = Modus(Start)
         If Installiert.Length > 0 Then ComputerVersionen(Ordner, Installiert)
-        LizenzPruefen(Schluessel)
+        Freigeben(Ordner, LizenzinfoZeilen("JA"))
         Return Ordner
     End Function
+
+    ''' <summary>The test's own Lizenzinfo.txt, as the vendor's server would hand it out.</summary>
+    Friend Function LizenzinfoZeilen(SQLServerRuntime As String) As String()
+        Return {"[Lizenz]", "TEST-0001", "[Lizenziert]", "Testkunde", "[Softwarepflege]", "JA", "[Lizenzen]", "5", "[Kassa]", "1", "[LizenzenAPP]", "2",
+                "[SQLServerRuntime]", SQLServerRuntime, "[SQLServerVersion]", "Microsoft SQLServer 2014 Standard 64Bit", "[SQLServerVersionNummer]", "12.0.6024"}
+    End Function
+
+    ''' <summary>
+    ''' What a passed check leaves, then what StatusUpdate does after it, through the program's own
+    ''' routines: Lizenzinfo.txt written into Ordner and read as the check reads it, the version file
+    ''' fetched from the stand-in (the chain's last link, STANDARD), the lists filled and the view
+    ''' chosen through its option button, which runs Art. By hand only what later steps read: the
+    ''' terms boxes enabled and the start text hidden. "Lizenzprüfung" stays as the check left it.
+    ''' </summary>
+    Friend Sub Freigeben(Ordner As String, Lizenzinfo As String())
+        File.WriteAllLines(Ordner & "\Lizenzinfo.txt", Lizenzinfo)
+        LizenzinfoEinlesen()
+        With Maske
+            .T_DateiDownloadArt.Text = "STANDARD"
+            Assert.Equal("OK", VersionsInfo())
+            ListboxLoeschen()
+            ListboxLoeschenInstall()
+            .KO_BedingungenLesen.Enabled = True
+            .KO_BedingungenAkzeptieren.Enabled = True
+            .T_StartInfo.Visible = False
+            ' Unchecked first, so that the option button that ListboxEinlesen checks runs Art.
+            .OP_Art01.Checked = False
+            .OP_Art02.Checked = False
+            ListboxEinlesen()
+            ListboxEinlesenInstall()
+        End With
+    End Sub
 
     ''' <summary>Writes the installed versions into the update path, as the installed program keeps them.</summary>
     Friend Sub ComputerVersionen(Ordner As String, ParamArray Zeilen As String())

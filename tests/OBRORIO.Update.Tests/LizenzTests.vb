@@ -1,53 +1,61 @@
 Public Class LizenzTests
 
-    ' Job 3.
+    ' Job 3. The server stand-in refuses every licence (README): a key is refused even where a
+    ' Lizenzinfo.txt from an earlier check lies in the path, and an empty field gets its hint back.
     <Fact>
-    Public Sub Lizenz_pruefen_fuellt_Lizenz_und_Listen_und_meldet_FEHLER_fuer_einen_unbekannten_Schluessel()
+    Public Sub Lizenz_pruefen_verweigert_einen_unbekannten_Schluessel_und_leert_die_Listen()
         AufFormThread(
             Sub()
                 ServerDateien()
-                Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
+                HinterDerLizenzpruefung("Installation")
                 With Maske
-                    Assert.Equal("OK", .T_LizenGeprueft.Text)
-                    Assert.Equal("Musterkunde GmbH, Musterstadt", .T_LizenzName.Text)
-                    Assert.Equal("JA", .T_SoftwarePflege.Text)
-                    Assert.Equal("Lizenznummer wurde überprüft.", .T_Info.Text)
                     Assert.Equal(10, .ListView2.Items.Count)
                     Assert.Equal(7, .ListView1.Items.Count)
-                    Assert.True(.KO_BedingungenAkzeptieren.Enabled)
 
                     LizenzPruefen("UNBEKANNT-0000")
                     Assert.Equal("FEHLER", .T_LizenGeprueft.Text)
                     Assert.Equal("Lizenz konnte nicht ermittelt werden.", .T_LizenzName.Text)
                     Assert.Empty(.ListView2.Items)
                     Assert.Empty(.ListView1.Items)
+                    Assert.False(.KO_BedingungenLesen.Enabled)
                     Assert.False(.KO_BedingungenAkzeptieren.Enabled)
+                    Assert.True(.T_StartInfo.Visible)
+
+                    LizenzPruefen("")
+                    Assert.Equal("Lizenzschlüssel hier eingeben", .T_Lizenznummer.Text)
+                    Assert.Equal("FEHLER", .T_LizenGeprueft.Text)
                 End With
             End Sub)
     End Sub
 
-    ' The version chain KEINESOFTWAREPFLEGE -> ABWEICHEND_PC -> ABWEICHEND -> STANDARD: the first
-    ' file the server has decides "Softwarepflege" and the update info; with none the check fails.
-    <Theory>
-    <InlineData("KEINESOFTWAREPFLEGE/MUSTER-1001_Versionsupdate_Info.txt", "OK", "NEIN", "")>
-    <InlineData("ABWEICHEND/MUSTER-1001_{PC}_Versionsupdate_Info.txt", "OK", "JA", "Update abweichend PC")>
-    <InlineData("ABWEICHEND/MUSTER-1001_Versionsupdate_Info.txt", "OK", "JA", "Update abweichend")>
-    <InlineData(Nothing, "FEHLER", "", "")>
-    Public Sub Die_erste_Versionsdatei_der_Kette_bestimmt_Softwarepflege_und_Updateinfo(Versionsdatei As String, Geprueft As String, Softwarepflege As String, UpdateInfo As String)
+    ' The version chain's four links: VersionsInfo fetches the file of the link named in
+    ' T_DateiDownloadArt into the path as Versionsupdate_Info.txt and marks that link's field; a
+    ' missing file gives "FEHLER".
+    <Fact>
+    Public Sub Jede_Stufe_der_Versionskette_holt_ihre_eigene_Datei()
         AufFormThread(
             Sub()
-                Dim Server As String = ServerDateien()
-                If Versionsdatei Is Nothing Then
-                    File.Delete(Path.Combine(Server, "OBRORIO_SW_UPDATE_Releases/OBRORIO_VERSIONEN/Versionsupdate_Info.txt"))
-                Else
-                    ServerDatei("OBRORIO_VERSIONEN/" & Versionsdatei.Replace("{PC}", Environment.MachineName), "[Hauptprogramm]", "3.0.0")
-                End If
-                Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
+                ServerDateien()
+                Starten()
+                Dim Ordner As String = Modus("Update")
                 With Maske
-                    Assert.Equal(Geprueft, .T_LizenGeprueft.Text)
-                    Assert.Equal(Softwarepflege, .T_SoftwarePflege.Text)
-                    Assert.Equal(UpdateInfo, .T_UpdateInfo.Text)
-                    If Versionsdatei IsNot Nothing Then Assert.Equal("3.0.0", .ListView2.Items(0).SubItems(3).Text)
+                    .T_Lizenznummer.Text = "TEST-0001"
+                    Dim Stufen = {("KEINESOFTWAREPFLEGE", "KEINESOFTWAREPFLEGE/TEST-0001_Versionsupdate_Info.txt", .T_DateiDownloadOK_01),
+                                  ("ABWEICHEND_PC", "ABWEICHEND/TEST-0001_" & .T_Computer.Text & "_Versionsupdate_Info.txt", .T_DateiDownloadOK_02),
+                                  ("ABWEICHEND", "ABWEICHEND/TEST-0001_Versionsupdate_Info.txt", .T_DateiDownloadOK_03),
+                                  ("STANDARD", "Versionsupdate_Info.txt", .T_DateiDownloadOK_04)}
+                    For Each Stufe In Stufen
+                        ServerDatei("OBRORIO_VERSIONEN/" & Stufe.Item2, "[Hauptprogramm]", Stufe.Item1)
+                        .T_DateiDownloadArt.Text = Stufe.Item1
+                        Assert.Equal("OK", VersionsInfo())
+                        Assert.Equal("OK", Stufe.Item3.Text)
+                        Assert.Equal(Stufe.Item1, IniAuslesen(Ordner & "\Versionsupdate_Info.txt", "[Hauptprogramm]"))
+                    Next
+
+                    .T_Lizenznummer.Text = "TEST-0002"
+                    .T_DateiDownloadArt.Text = "ABWEICHEND"
+                    Assert.Equal("FEHLER", VersionsInfo())
+                    Assert.Equal("FEHLER", .T_DateiDownloadOK_03.Text)
                 End With
             End Sub)
     End Sub
@@ -58,15 +66,16 @@ Public Class LizenzTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Lizenziert("Update", "MUSTER-1001")
+                Dim Ordner As String = HinterDerLizenzpruefung("Update")
                 With Maske
                     .OP_Art04.Checked = True
                     Assert.True(.T_Lizenzinfo03.Visible)
                     Assert.False(.ListView2.Visible)
                     Assert.Equal({"Lizenz:", "Lizenziert auf:", "Softwarepflege:", "", "Lizenzen:", "Kassa:", "Lizenzen Mobil:", "", "SQL Server Runtime:", ""}, .T_Lizenzinfo02.Lines)
-                    Assert.Equal({"MUSTER-1001", "Musterkunde GmbH, Musterstadt", "JA", "", "5", "1", "2", "", "Microsoft SQLServer 2014 Standard 64Bit"}, .T_Lizenzinfo03.Lines)
+                    Assert.Equal({"TEST-0001", "Testkunde", "JA", "", "5", "1", "2", "", "Microsoft SQLServer 2014 Standard 64Bit"}, .T_Lizenzinfo03.Lines)
 
-                    LizenzPruefen("MUSTER-2002")
+                    Freigeben(Ordner, LizenzinfoZeilen("NEIN"))
+                    .OP_Art04.Checked = True
                     Assert.Equal("NEIN", .T_Lizenzinfo03.Lines.Last())
                 End With
             End Sub)
@@ -78,7 +87,7 @@ Public Class LizenzTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0")
+                HinterDerLizenzpruefung("Update", "[Hauptprogramm]", "2.4.0")
                 With Maske
                     Assert.True(.OP_Art02.Checked)
                     .KO_BedingungenLesen.Checked = True

@@ -13,14 +13,14 @@ Public Class RegelnTests
             Sub()
                 ServerDateien()
                 ServerDatei("OBRORIO_VERSIONEN/Versionsupdate_Info.txt", "[Hauptprogramm]", "2.5.0", "[Auftragsplanung]", "2.5.0", "[Seriendruck]", "1.2.0")
-                Dim Ordner As String = Lizenziert("Update", "MUSTER-1001", "[Hauptprogramm]", "2.4.0", "[Auftragsplanung]", "2.5.0", "[Datanorm]", "1.3.0", "[Seriendruck]", "1.2.0")
+                Dim Ordner As String = HinterDerLizenzpruefung("Update", "[Hauptprogramm]", "2.4.0", "[Auftragsplanung]", "2.5.0", "[Datanorm]", "1.3.0", "[Seriendruck]", "1.2.0")
                 With Maske
                     Assert.Equal({"Update", "OK", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich"}, Spalte(.ListView2, 0))
                     Assert.Equal({True, False, False}, .ListView2.Items.Cast(Of ListViewItem).Take(3).Select(Function(Zeile) Zeile.Checked))
                     Assert.True(.OP_Art01.Checked)
 
                     File.Delete(Ordner & "\Versionsupdate_Info_Computer.txt")
-                    LizenzPruefen("MUSTER-1001")
+                    Freigeben(Ordner, LizenzinfoZeilen("JA"))
                     Assert.Equal("nicht installiert", .ListView2.Items(0).SubItems(4).Text)
                     Assert.All(Spalte(.ListView2, 0), Sub(Status) Assert.Equal("nicht möglich", Status))
                 End With
@@ -33,7 +33,7 @@ Public Class RegelnTests
         AufFormThread(
             Sub()
                 ServerDateien()
-                Dim Ordner As String = Lizenziert("Installation", "MUSTER-1001")
+                Dim Ordner As String = HinterDerLizenzpruefung("Installation")
                 With Maske
                     Assert.All(Spalte(.ListView2, 0), Sub(Status) Assert.Equal("nicht möglich", Status))
                     Assert.False(.ListView2.CheckBoxes)
@@ -41,7 +41,7 @@ Public Class RegelnTests
                     Assert.True(.OP_Art01.Checked)
 
                     File.WriteAllText(Ordner & "\OBRORIO.ade", "")
-                    LizenzPruefen("MUSTER-1001")
+                    Freigeben(Ordner, LizenzinfoZeilen("JA"))
                     Assert.All(Spalte(.ListView2, 0), Sub(Status) Assert.Equal("Update", Status))
                     Assert.Equal("ProgrammInstalliert", .ListView2.Items(0).SubItems(2).Text)
                     Assert.Equal("nicht installiert", .ListView2.Items(1).SubItems(4).Text)

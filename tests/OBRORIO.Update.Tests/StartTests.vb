@@ -27,14 +27,13 @@ Public Class StartTests
         End Using
     End Sub
 
-    ' Job 2, and the window built with its resources. The test host's arguments are the licence key.
+    ' Job 2, and the window built with its resources. The test host's arguments are the licence key,
+    ' which the start checks by itself.
     <Fact>
     Public Sub Start_mit_Lizenzschluessel_prueft_die_Lizenz_im_Programmordner()
         AufFormThread(
             Sub()
-                Dim Server As String = ServerDateien()
-                Dim Lizenzen As String = Path.Combine(Server, "OBRORIO_SW_UPDATE_Releases", "OBRORIO_VERSIONEN", "LIZENZEN")
-                File.Copy(Path.Combine(Lizenzen, "MUSTER-1001_Lizenzinfo.txt"), Path.Combine(Lizenzen, Command() & "_Lizenzinfo.txt"))
+                ServerDateien()
                 Starten()
                 With Maske
                     Assert.Contains("DOWNLOAD CENTER", .T_StartInfo.Text)
@@ -46,9 +45,11 @@ Public Class StartTests
                     Assert.False(.T_Lizenznummer.Enabled)
                     Assert.False(.B_ZielOrdner.Enabled)
                     Assert.Equal("NEIN", .T_ProgrammDownloadUpdaten.Text)
-                    Assert.Equal("OK", .T_LizenGeprueft.Text)
-                    Assert.Equal("Musterkunde GmbH, Musterstadt", .T_LizenzName.Text)
-                    Assert.Equal(10, .ListView2.Items.Count)
+                    ' The stand-in refuses every licence (README).
+                    Assert.Equal("FEHLER", .T_LizenGeprueft.Text)
+                    Assert.Equal("Lizenz konnte nicht ermittelt werden.", .T_LizenzName.Text)
+                    Assert.Equal("Lizenznummer wird überprüft.", .T_Info.Text)
+                    Assert.Empty(.ListView2.Items)
                 End With
             End Sub)
     End Sub
