@@ -2,6 +2,8 @@
 ' had here. It serves the files of one folder by URL path on the port given, and answers 404 for
 ' a missing file; it holds no answers of its own. The download center reaches it through
 ' http_proxy=http://127.0.0.1:PORT, so requests come in proxy form and only the path counts.
+' It also stands in for the vendor's licence answer, and always refuses it: every request for a
+' licence file (under LIZENZEN) gets 404, whatever the folder holds.
 ' Usage: mono DownloadServer.exe FOLDER PORT
 Imports System.IO
 Imports System.Net
@@ -26,6 +28,8 @@ Public Module DownloadServer
         Return Listener
     End Function
 
+    Private Const Lizenzen As String = "/OBRORIO_SW_UPDATE_Releases/OBRORIO_VERSIONEN/LIZENZEN/"
+
     Private Sub Serve(Listener As HttpListener, Folder As String)
         Do While Listener.IsListening
             Dim Context As HttpListenerContext
@@ -34,8 +38,9 @@ Public Module DownloadServer
             Catch ex As Exception
                 Exit Do
             End Try
-            Dim Datei As String = Path.Combine(Folder, Uri.UnescapeDataString(Context.Request.Url.AbsolutePath).TrimStart("/"c))
-            If File.Exists(Datei) Then
+            Dim Anfrage As String = Uri.UnescapeDataString(Context.Request.Url.AbsolutePath)
+            Dim Datei As String = Path.Combine(Folder, Anfrage.TrimStart("/"c))
+            If File.Exists(Datei) AndAlso Not Anfrage.StartsWith(Lizenzen, StringComparison.OrdinalIgnoreCase) Then
                 Dim Inhalt As Byte() = File.ReadAllBytes(Datei)
                 Context.Response.ContentLength64 = Inhalt.Length
                 Context.Response.OutputStream.Write(Inhalt, 0, Inhalt.Length)
