@@ -50,9 +50,9 @@ Module bas_ListView
                 End If
             End If
 
-            ' Prüfstatus is not reset between components. Once it holds "nicht möglich", every
-            ' later row in update mode skips the version comparison and keeps that status. In
-            ' installation mode, every row reuses the value set for the main program.
+            ' Prüfstatus is not reset between components. When the main program is not installed,
+            ' every later row in update mode skips the version comparison and keeps its "nicht
+            ' möglich". In installation mode, every row reuses the value set for the main program.
             Prüfstatus = ""
 
             .ListView2.CheckBoxes = True
@@ -104,8 +104,7 @@ Module bas_ListView
                 Else
                     Installstatus = "nicht installiert"
                     ' Setting this here is what blocks the version comparison for the main program
-                    ' and, through the carried-over Prüfstatus, for all later components in update
-                    ' mode.
+                    ' and, with T_HauptsoftwareTrueFalse, for all later components in update mode.
                     Prüfstatus = "nicht möglich"
                     ' The flag is written as the text "True" or "False". Only the main program row
                     ' sets it, so it reflects the main program alone.
@@ -213,7 +212,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -280,7 +279,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -343,7 +342,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -405,7 +404,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -467,7 +466,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -530,7 +529,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -589,7 +588,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -646,7 +645,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -704,7 +703,7 @@ Module bas_ListView
                 If Hauptmaske.T_Start.Text = "Installation" Then
                 Else
                     'Wenn Vorgang nicht möglich
-                    If Prüfstatus = "nicht möglich" Then
+                    If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                     Else
                         'verschiedenheit
                         If Version_Programm = Version_update Then
@@ -736,10 +735,8 @@ Module bas_ListView
 
             End With
 
-            ' This reads whatever Prüfstatus the last row left behind. In update mode that is the
-            ' TAPI row, or an earlier "nicht möglich" carried forward. In installation mode it is
-            ' the main program's status.
-            If Prüfstatus = "nicht möglich" Then
+            ' Without the main program nothing can be updated, so the installation view is chosen.
+            If Hauptmaske.T_HauptsoftwareTrueFalse.Text = "False" Then
                 .OP_Art01.Checked = True
             Else
                 .OP_Art02.Checked = True

@@ -5,8 +5,9 @@ Public Class RegelnTests
         Return Liste.Items.Cast(Of ListViewItem).Select(Function(Zeile) Zeile.SubItems(Nummer).Text).ToArray()
     End Function
 
-    ' Update mode: installed against offered versions, row by row; the first "nicht möglich" holds for
-    ' every row after it, and a main program that is not installed makes the whole list "nicht möglich".
+    ' Update mode: installed against offered versions, row by row; a component that is not offered is
+    ' "nicht möglich" alone, and the view follows the main program, not the last row. A main program
+    ' that is not installed makes the whole list "nicht möglich" and chooses the installation view.
     <Fact>
     Public Sub Updatemodus_vergleicht_installierte_mit_angebotenen_Versionen()
         AufFormThread(
@@ -14,15 +15,18 @@ Public Class RegelnTests
                 ServerDateien()
                 ServerDatei("OBRORIO_VERSIONEN/Versionsupdate_Info.txt", "[Hauptprogramm]", "2.5.0", "[Auftragsplanung]", "2.5.0", "[Seriendruck]", "1.2.0")
                 Dim Ordner As String = HinterDerLizenzpruefung("Update", "[Hauptprogramm]", "2.4.0", "[Auftragsplanung]", "2.5.0", "[Datanorm]", "1.3.0", "[Seriendruck]", "1.2.0")
+                File.Copy(GetType(Hauptmaske).Assembly.Location, Ordner & "\OBRORIO_TAPI.exe")
+                Freigeben(Ordner, LizenzinfoZeilen("JA"))
                 With Maske
-                    Assert.Equal({"Update", "OK", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich", "nicht möglich"}, Spalte(.ListView2, 0))
+                    Assert.Equal({"Update", "OK", "nicht möglich", "OK", "OK", "OK", "OK", "OK", "OK", "nicht möglich"}, Spalte(.ListView2, 0))
                     Assert.Equal({True, False, False}, .ListView2.Items.Cast(Of ListViewItem).Take(3).Select(Function(Zeile) Zeile.Checked))
-                    Assert.True(.OP_Art01.Checked)
+                    Assert.True(.OP_Art02.Checked)
 
                     File.Delete(Ordner & "\Versionsupdate_Info_Computer.txt")
                     Freigeben(Ordner, LizenzinfoZeilen("JA"))
                     Assert.Equal("nicht installiert", .ListView2.Items(0).SubItems(4).Text)
                     Assert.All(Spalte(.ListView2, 0), Sub(Status) Assert.Equal("nicht möglich", Status))
+                    Assert.True(.OP_Art01.Checked)
                 End With
             End Sub)
     End Sub
