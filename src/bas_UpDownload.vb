@@ -68,6 +68,18 @@ Module bas_UpDownload
         End Try
     End Sub
 
+    Private Sub MyWebClient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles MyWebClient.DownloadFileCompleted
+        ' A failed download ends the run; its row reads FEHLER instead of staying "in Arbeit".
+        If e.Error Is Nothing Then Exit Sub
+        With Hauptmaske
+            .Timer1.Enabled = False
+            .T_Info.Text = "Fehler kein download möglich."
+            For Each LVT In .ListView1.Items.Cast(Of ListViewItem).Concat(.ListView2.Items.Cast(Of ListViewItem))
+                If LVT.SubItems(0).Text = "in Arbeit" Then LVT.SubItems(0).Text = "FEHLER"
+            Next
+        End With
+    End Sub
+
     Public Function IsFileInUse(ByVal fullFilePath As String) As Boolean
         Dim fileNumber As Integer
         fileNumber = FreeFile()
@@ -242,57 +254,71 @@ Module bas_UpDownload
                             'Hauptprogramm
                             If LVT.SubItems(1).Text = "Hauptprogramm" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                             'Auftragsplanung
                             If LVT.SubItems(1).Text = "Auftragsplanung" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_Terminplanung01.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_Terminplanung01.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_Terminplanung01.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_Terminplanung01.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                             'Datanorm
                             If LVT.SubItems(1).Text = "Datanorm" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIODatanorm.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIODatanorm.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIODatanorm.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIODatanorm.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                             'Seriendruck
                             If LVT.SubItems(1).Text = "Seriendruck" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIOSeriendruck.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIOSeriendruck.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIOSeriendruck.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIOSeriendruck.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                             'Systemeinstellung
                             If LVT.SubItems(1).Text = "Systemeinstellung" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_Systemeinstellung.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_Systemeinstellung.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_Systemeinstellung.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_Systemeinstellung.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                             'Fibu Schnittstelle BMD
                             If LVT.SubItems(1).Text = "Fibu Schnittstelle BMD" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_BMD_Schnittstelle.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_BMD_Schnittstelle.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_BMD_Schnittstelle.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_BMD_Schnittstelle.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                             'Fibu Schnittstelle RZL
                             If LVT.SubItems(1).Text = "Fibu Schnittstelle RZL" Then
                                 LVT.SubItems(0).Text = "OK"
-                                ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_RZL_Schnittstelle.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_RZL_Schnittstelle.ade")
-                                LVT.SubItems(2).Text = LVT.SubItems(3).Text
-                                LVT.SubItems(4).Text = "installiert"
+                                LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_RZL_Schnittstelle.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_RZL_Schnittstelle.ade")
+                                If LVT.SubItems(0).Text = "OK" Then
+                                    LVT.SubItems(2).Text = LVT.SubItems(3).Text
+                                    LVT.SubItems(4).Text = "installiert"
+                                End If
                                 Hauptmaske.ProgressBar1.Value = 0
                             End If
                         End If
@@ -909,7 +935,8 @@ Module bas_UpDownload
 
     Public Sub PruefeDownloadOK()
         With Hauptmaske
-            If .T_DateiDownloadOK.Text = "OK" Then
+            ' The file is only closed once the download is no longer busy.
+            If .T_DateiDownloadOK.Text = "OK" And Not MyWebClient.IsBusy Then
                 Download_Install_Update()
             End If
 

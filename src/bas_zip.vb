@@ -2,7 +2,8 @@ Imports System.IO
 Imports System.IO.Compression
 
 Module bas_zip
-    Sub ZipEntpacken(ByVal zipPath, ByVal extractPath, ByVal Datei)
+    Function ZipEntpacken(ByVal zipPath, ByVal extractPath, ByVal Datei)
+        ZipEntpacken = "FEHLER"
         Try
             ' ExtractToDirectory fails if a target file already exists, so this file is removed
             ' first.
@@ -12,10 +13,11 @@ Module bas_zip
             End If
 
             ZipFile.ExtractToDirectory(zipPath, extractPath)
+            ZipEntpacken = "OK"
         Catch ex As Exception
 
         End Try
-    End Sub
+    End Function
 
     Sub ZipPacken(ByVal startPath, ByVal zipPath)
         Try

@@ -1,3 +1,5 @@
+Imports System.IO.Compression
+
 Public Class DownloadTests
 
     Private Shared Sub NurAnkreuzen(Liste As ListView, ParamArray Zeilen As Integer())
@@ -27,6 +29,32 @@ Public Class DownloadTests
                 End With
                 Assert.StartsWith("Sample OBRORIO.ade 2.5.0", File.ReadAllText(Path.Combine(Ordner, "OBRORIO.ade")))
                 Assert.StartsWith("Sample OBRORIO.ONLV.exe 1.0.3", File.ReadAllText(Ordner & "\OBRORIO.ONLV.exe"))
+            End Sub)
+    End Sub
+
+    ' Job 7: an archive that can't be unpacked whole leaves its row "FEHLER" and its version as it was;
+    ' a download that fails ends the run, its row "FEHLER".
+    <Fact>
+    Public Sub Update_meldet_was_nicht_installiert_wurde()
+        AufFormThread(
+            Sub()
+                Dim Releases As String = Path.Combine(ServerDateien(), "OBRORIO_SW_UPDATE_Releases")
+                Using Archiv As ZipArchive = ZipFile.Open(Path.Combine(Releases, "OBRORIO_Hauptprogramm", "2.5.0", "OBRORIO.zip"), ZipArchiveMode.Update)
+                    Archiv.CreateEntry("Liesmich.txt")
+                End Using
+                File.Delete(Path.Combine(Releases, "OBRORIO_Auftragsplanung", "2.5.0", "OBRORIO_Terminplanung01.zip"))
+                Dim Ordner As String = HinterDerLizenzpruefung("Update", "[Hauptprogramm]", "2.4.0", "[Auftragsplanung]", "2.4.0")
+                File.WriteAllText(Path.Combine(Ordner, "Liesmich.txt"), "alt")
+                With Maske
+                    NurAnkreuzen(.ListView2, 0, 1)
+                    .KO_BedingungenAkzeptieren.Checked = True
+                    .B_UpdateStarten.PerformClick()
+                    Warten(Function() Not .Timer1.Enabled)
+                    For Each Zeile As Integer In {0, 1}
+                        Assert.Equal("FEHLER", .ListView2.Items(Zeile).Text)
+                        Assert.Equal("2.4.0", .ListView2.Items(Zeile).SubItems(2).Text)
+                    Next
+                End With
             End Sub)
     End Sub
 
