@@ -140,7 +140,7 @@ Module bas_Allgemein
             End With
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
