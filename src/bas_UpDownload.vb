@@ -253,7 +253,6 @@ Module bas_UpDownload
                         If LVT.Checked = False And LVT.SubItems(0).Text = "entpacken" Then
                             'Hauptprogramm
                             If LVT.SubItems(1).Text = "Hauptprogramm" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
@@ -263,7 +262,6 @@ Module bas_UpDownload
                             End If
                             'Auftragsplanung
                             If LVT.SubItems(1).Text = "Auftragsplanung" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_Terminplanung01.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_Terminplanung01.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
@@ -273,7 +271,6 @@ Module bas_UpDownload
                             End If
                             'Datanorm
                             If LVT.SubItems(1).Text = "Datanorm" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIODatanorm.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIODatanorm.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
@@ -283,7 +280,6 @@ Module bas_UpDownload
                             End If
                             'Seriendruck
                             If LVT.SubItems(1).Text = "Seriendruck" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIOSeriendruck.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIOSeriendruck.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
@@ -293,7 +289,6 @@ Module bas_UpDownload
                             End If
                             'Systemeinstellung
                             If LVT.SubItems(1).Text = "Systemeinstellung" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_Systemeinstellung.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_Systemeinstellung.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
@@ -303,7 +298,6 @@ Module bas_UpDownload
                             End If
                             'Fibu Schnittstelle BMD
                             If LVT.SubItems(1).Text = "Fibu Schnittstelle BMD" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_BMD_Schnittstelle.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_BMD_Schnittstelle.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
@@ -313,7 +307,6 @@ Module bas_UpDownload
                             End If
                             'Fibu Schnittstelle RZL
                             If LVT.SubItems(1).Text = "Fibu Schnittstelle RZL" Then
-                                LVT.SubItems(0).Text = "OK"
                                 LVT.SubItems(0).Text = ZipEntpacken(Hauptmaske.T_ZielPfad02.Text & "\TEMP_DOWNLOAD\OBRORIO_RZL_Schnittstelle.zip", Hauptmaske.T_ZielPfad02.Text, "OBRORIO_RZL_Schnittstelle.ade")
                                 If LVT.SubItems(0).Text = "OK" Then
                                     LVT.SubItems(2).Text = LVT.SubItems(3).Text
