@@ -211,7 +211,7 @@ Public Class Hauptmaske
 
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles KO_BedingungenLesen.CheckedChanged
+    Private Sub KO_BedingungenLesen_CheckedChanged(sender As Object, e As EventArgs) Handles KO_BedingungenLesen.CheckedChanged
         AllgemeineBedingungen()
     End Sub
 
