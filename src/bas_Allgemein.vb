@@ -31,8 +31,6 @@ Module bas_Allgemein
         Return s.ToString()
     End Function
     Public Function KennwortVerschluesslen(KennwortString)
-        Dim Kennwort = ""
-
         Dim Bearb1 As String
         Dim KennwortBL As String = ""
 
@@ -48,9 +46,7 @@ Module bas_Allgemein
 
         Next
 
-        Kennwort = KennwortBL
-
-        Return Kennwort
+        Return KennwortBL
 
     End Function
 

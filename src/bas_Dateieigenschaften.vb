@@ -33,11 +33,7 @@ Module bas_Dateieigenschaften
                     Ergebnis = "ProgrammInstalliert"
                 End If
             Else
-                Dim Datei01 As String
-
-                Datei01 = PfadDatei
-
-                Dim myFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(Datei01)
+                Dim myFileVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(PfadDatei)
                 With myFileVersionInfo
                     Ergebnis = .ProductVersion
                 End With

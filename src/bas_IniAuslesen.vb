@@ -1,6 +1,5 @@
 Module bas_IniAuslesen
     Dim PfadDatenbank As String
-    Dim suchen02 As String
 
     ''' <summary>
     ''' The line after an exact key line is its value, and the last match wins. No match or any read
@@ -10,7 +9,6 @@ Module bas_IniAuslesen
         Dim SysResult
         Dim Line As String
 
-        suchen02 = Suchen
         SysResult = ""
         Try
             Dim sr As IO.StreamReader
@@ -20,7 +18,7 @@ Module bas_IniAuslesen
 
                 Line = sr.ReadLine()
 
-                If Line = suchen02 Then
+                If Line = Suchen Then
                     SysResult = sr.ReadLine()
                 End If
 
