@@ -60,7 +60,7 @@ Module bas_ListView
             ' In installation mode the ColumnHeader3 column is hidden and its width is given to
             ' ColumnHeader2, so the total list width stays the same. Calling this again in that
             ' mode adds 0, because ColumnHeader3 is already 0.
-            If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+            If Hauptmaske.T_Start.Text = "Installation" Then
                 With .ColumnHeader3
                     ' Vorhanden is a String, so the width is converted to text here and back to a
                     ' number on the addition below.
@@ -83,7 +83,7 @@ Module bas_ListView
                 Dim Komplett_Datei As String = Pfad & "\" & Datei
 
                 'Versionslisieren Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     ' In installation mode the installed version is read from the .ade file
                     ' itself. Otherwise it is read from the computer's own version list, under the
                     ' same section name that the update list uses.
@@ -180,7 +180,7 @@ Module bas_ListView
                 Komplett_Datei = Pfad & "\" & Datei
 
                 'Versionslist Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     Version_Programm = bas_Dateieigenschaften.Version_ADE(Komplett_Datei)
                 Else
 
@@ -251,7 +251,7 @@ Module bas_ListView
                 Komplett_Datei = Pfad & "\" & Datei
 
                 'Versionslisten Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     Version_Programm = bas_Dateieigenschaften.Version_ADE(Komplett_Datei)
                 Else
 
@@ -316,7 +316,7 @@ Module bas_ListView
                 Komplett_Datei = Pfad & "\" & Datei
 
                 'Versionslisten Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     Version_Programm = bas_Dateieigenschaften.Version_ADE(Komplett_Datei)
                 Else
 
@@ -377,7 +377,7 @@ Module bas_ListView
                 Komplett_Datei = Pfad & "\" & Datei
 
                 'Versionslisten Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     Version_Programm = bas_Dateieigenschaften.Version_ADE(Komplett_Datei)
                 Else
 
@@ -439,7 +439,7 @@ Module bas_ListView
                 Komplett_Datei = Pfad & "\" & Datei
 
                 'Versionslisten Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     Version_Programm = bas_Dateieigenschaften.Version_ADE(Komplett_Datei)
                 Else
 
@@ -501,7 +501,7 @@ Module bas_ListView
                 Komplett_Datei = Pfad & "\" & Datei
 
                 'Versionslisten Programm auf Computer 
-                If OBRORIO.Update.Hauptmaske.T_Start.Text = "Installation" Then
+                If Hauptmaske.T_Start.Text = "Installation" Then
                     Version_Programm = bas_Dateieigenschaften.Version_ADE(Komplett_Datei)
                 Else
 
