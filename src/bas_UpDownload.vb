@@ -53,14 +53,14 @@ Module bas_UpDownload
                     If .T_DateiDownloadArt.Text = "UpdateSQLSicherungClient" Then .T_DateiDownloadOK.Text = "OK" : .ListView2.Items(8).SubItems(0).Text = "kopieren"
                     If .T_DateiDownloadArt.Text = "UpdateTAPIausgehend" Then .T_DateiDownloadOK.Text = "OK" : .ListView2.Items(9).SubItems(0).Text = "kopieren"
 
-                    If .T_DateiDownloadArt.Text = "DownloadHauptprogramm" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(0).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadSpeichernUnter" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(1).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadAutomatischesUpdate" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(2).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadInterneKommunikation" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(3).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadRuntime" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(4).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadRuntimeServicePack3" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(5).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadSQLSERVER2014Standard64bit" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(6).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
-                    If .T_DateiDownloadArt.Text = "DownloadSQLSERVER2014Express64bit" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(6).SubItems(0).Text = "OK" : .ProgressBar1.Value = 00
+                    If .T_DateiDownloadArt.Text = "DownloadHauptprogramm" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(0).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadSpeichernUnter" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(1).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadAutomatischesUpdate" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(2).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadInterneKommunikation" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(3).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadRuntime" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(4).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadRuntimeServicePack3" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(5).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadSQLSERVER2014Standard64bit" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(6).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
+                    If .T_DateiDownloadArt.Text = "DownloadSQLSERVER2014Express64bit" Then .T_DateiDownloadOK.Text = "OK" : .ListView1.Items(6).SubItems(0).Text = "OK" : .ProgressBar1.Value = 0
                 End If
             End With
         Catch ex As Exception
